@@ -29,6 +29,7 @@ Public Class Form
     Dim qOutB As Object = New Queue
     Dim qDropA As Object = New Queue
     Dim qDropB As Object = New Queue
+    Dim AboutBox As New About
 
     Const B = 2.0
     Const N = 100.0
@@ -883,6 +884,10 @@ Public Class Form
     Private Sub OutBSpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles OutBSpeed.Scroll
         OutBSpeedDis.Text = CType((5001 - OutBSpeed.Value) / 20000, String)
         Mu2_N = Val(OutBSpeedDis.Text)
+    End Sub
+
+    Private Sub OBLELIN_Logo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OBLELIN_Logo.Click
+        AboutBox.Show()
     End Sub
 
     Private Sub AutoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoButton.Click

@@ -16,4 +16,20 @@ Public Class FormTests
             Assert.All(drops, Sub(p) Assert.False(p.Visible))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LogoOpensTheOneAboutBoxAndCloseHidesIt()
+        Using f = Shown()
+            Click(f.OBLELIN_Logo)
+            Dim box = Application.OpenForms.OfType(Of FYP_4_13.About)().Single()
+            Assert.True(box.Visible)
+            Assert.Matches(NumericVersion, box.Version.Text)
+            box.CloseButton.PerformClick()
+            Assert.False(box.Visible)
+            Click(f.OBLELIN_Logo)
+            Assert.True(box.Visible)
+            Assert.Single(Application.OpenForms.OfType(Of FYP_4_13.About)())
+            box.Dispose()
+        End Using
+    End Sub
 End Class
