@@ -865,15 +865,15 @@ Public Class Form
 
 
     Private Sub InASpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles InASpeed.Scroll
+        InASpeedDis.Text = CType((5001 - InASpeed.Value) / 1000, String)
         Lambda1 = Val(InASpeedDis.Text)
         h1 = Lambda1 / 24
-        InASpeedDis.Text = CType((5001 - InASpeed.Value) / 1000, String)
     End Sub
 
     Private Sub InBSpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles InBSpeed.Scroll
+        InBSpeedDis.Text = CType((5001 - InBSpeed.Value) / 1000, String)
         Lambda2 = Val(InBSpeedDis.Text)
         h2 = Lambda2 / 24
-        InBSpeedDis.Text = CType((5001 - InBSpeed.Value) / 1000, String)
     End Sub
 
     Private Sub OutASpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles OutASpeed.Scroll
