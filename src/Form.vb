@@ -355,7 +355,7 @@ Public Class Form
             Else
                 Tub.Text = CType(Val(Tub.Text) - 2, String)
                 TubGraphUpdate()
-                TubB.Text = CType(Val(TubB.Text) - 2, String)
+                TubB.Text = CType(Val(TubB.Text) - 1, String)
                 OutB.Text = CType(Val(OutB.Text) + 1, String)
                 qOutB.enqueue(1)
             End If
@@ -642,7 +642,7 @@ Public Class Form
                         ' A large drop needs two free units, so it overflows once Tub reaches 99.
                         If (Val(Tub.Text) + 2 <= N) Then
                             Tub.Text = CType(Val(Tub.Text) + 2, String)
-                            TubB.Text = CType(Val(TubB.Text) + 2, String)
+                            TubB.Text = CType(Val(TubB.Text) + 1, String)
                             AcceptedB.Text = CType(Val(AcceptedB.Text) + 1, String)
                             TubGraphUpdate()
                         Else
