@@ -776,6 +776,15 @@ Public Class Form
         Dim i As Integer
         Timer.Enabled = False
         StartButton.Text = "Start"
+        ' Drops still on the belts belong to the old game.
+        qComeA.Clear()
+        qComeB.Clear()
+        qInA.Clear()
+        qInB.Clear()
+        qOutA.Clear()
+        qOutB.Clear()
+        qDropA.Clear()
+        qDropB.Clear()
         InA.Text = 0
         InB.Text = 0
         OutA.Text = 0

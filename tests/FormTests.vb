@@ -125,7 +125,14 @@ Public Class FormTests
             f.StartButton.PerformClick()
             f.AutoButton.PerformClick()
             PumpUntil(f, 100)
+            For Each name In {"qComeA", "qComeB", "qInA", "qInB", "qDropA", "qDropB"}
+                Belt(f, name).Enqueue(1)
+            Next
             f.ResetButton.PerformClick()
+            ' Drops that were on the belts at Reset do not reach the new game.
+            For i = 1 To 30
+                f.UpdateQueue()
+            Next
             Dim counters = {f.TotalEvent, f.TimeCount, f.AcceptedA, f.AcceptedB, f.BlockA, f.BlockB, f.DropA, f.DropB}
             Assert.All(counters, Sub(c) Assert.Equal("0", c.Text))
             Assert.Equal("52", f.Tub.Text)
