@@ -896,6 +896,10 @@ Public Class Form
     End Sub
 
     Private Sub OBLELIN_Logo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OBLELIN_Logo.Click
+        ' Closing the box with its title bar's close disposes it; Close hides it.
+        If AboutBox.IsDisposed Then
+            AboutBox = New About
+        End If
         AboutBox.Show()
     End Sub
 

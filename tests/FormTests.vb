@@ -29,6 +29,11 @@ Public Class FormTests
             Click(f.OBLELIN_Logo)
             Assert.True(box.Visible)
             Assert.Single(Application.OpenForms.OfType(Of FYP_4_13.About)())
+            ' The title bar's close disposes the box; the logo still opens one.
+            box.Close()
+            Click(f.OBLELIN_Logo)
+            box = Application.OpenForms.OfType(Of FYP_4_13.About)().Single()
+            Assert.True(box.Visible)
             box.Dispose()
         End Using
     End Sub
