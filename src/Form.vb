@@ -111,7 +111,7 @@ Public Class Form
             gamma0 = h2 + 0.5 * (Td - Fix(Td) + 1) * Lambda2
             E0 = ((Lambda2_B + 2 * Mu2 * D2new_B / Dbar_B * (Fix(Tv) + 2 - uSTAR_B)) * P(Fix(Tv) + 2) + (Lambda1_B + Lambda2_B + Mu1 * D1new_B / Dbar_B * (Fix(Tv) + 1 - uSTAR_B) + 2 * Mu2 * D2new_B / Dbar_B * (Fix(Tv) + 1 - uSTAR_B)) * P(Fix(Tv) + 1)) / ((gamma1 + gamma0) * P(Fix(Tv)) + gamma2 * P(Fix(Tv) - 1))
             u0 = Math.Sqrt(2 * pi * Delta_S) * H((uSTAR_S - Fix(Tv) / N) / Math.Sqrt(Delta_S))
-            u1 = Math.Sqrt(2 * pi * Delta_B) * (H((Fix(Tv) / N - uSTAR_B) / Math.Sqrt(Delta_B)) + H((1 - uSTAR_B) / Math.Sqrt(Delta_B)))
+            u1 = Math.Sqrt(2 * pi * Delta_B) * (H((Fix(Tv) / N - uSTAR_B) / Math.Sqrt(Delta_B)) - H((1 - uSTAR_B) / Math.Sqrt(Delta_B)))
             ' C1 and C2 scale the below- and above-threshold pieces so that C1*u0 + C2*u1 = 1 and
             ' C1/C2 = E0.
             C2 = 1 / (E0 * u0 + u1)
