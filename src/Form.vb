@@ -177,7 +177,7 @@ Public Class Form
         ' chosen level. For example, 90 becomes 91, and the line sits at 420 - 120*91/100, about
         ' 311.
         Threshold.Text = CType(Threshold.Text, Double) + 1
-        ThresholdControl.Value = CType(Threshold.Text, Integer)
+        ThresholdControl.Value = (N - CType(Threshold.Text, Integer)) * 10
         Dim drawLocation As System.Drawing.Point
         drawLocation = ThresholdLine.Location
         drawLocation.Y = 420 - 120 * Val(Threshold.Text) / N
