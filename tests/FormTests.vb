@@ -135,9 +135,7 @@ Public Class FormTests
             Next
             f.ResetButton.PerformClick()
             ' Drops that were on the belts at Reset do not reach the new game.
-            For i = 1 To 30
-                f.UpdateQueue()
-            Next
+            Ticks(f, 30)
             Dim counters = {f.TotalEvent, f.TimeCount, f.AcceptedA, f.AcceptedB, f.BlockA, f.BlockB, f.DropA, f.DropB}
             Assert.All(counters, Sub(c) Assert.Equal("0", c.Text))
             Assert.Equal("52", f.Tub.Text)

@@ -1,12 +1,5 @@
 ''' <summary>The rules the jobs rest on: admission, overflow, the threshold table, the maths.</summary>
 Public Class RuleTests
-    ''' <summary>Moves every belt one slot, n times, as each tick of the game does.</summary>
-    Sub Ticks(ByVal f As FYP_4_13.Form, ByVal n As Integer)
-        For i = 1 To n
-            f.UpdateQueue()
-        Next
-    End Sub
-
     <Fact>
     Public Sub AtTheThresholdSmallArrivalsAreBlockedAndLargeOnesStillEnter()
         Using f = Shown()

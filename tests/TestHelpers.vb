@@ -38,6 +38,13 @@ Module TestHelpers
         End While
     End Sub
 
+    ''' <summary>Moves every belt one slot, n times, as each tick of the game does.</summary>
+    Sub Ticks(ByVal f As FYP_4_13.Form, ByVal n As Integer)
+        For i = 1 To n
+            f.UpdateQueue()
+        Next
+    End Sub
+
     ''' <summary>One of the game's belts, a private Queue of the form.</summary>
     Function Belt(ByVal f As FYP_4_13.Form, ByVal name As String) As Queue
         Return CType(GetType(FYP_4_13.Form).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Queue)
