@@ -424,15 +424,15 @@ Public Class Form
             WaterDropB(i).Size = New System.Drawing.Size(16, 26)
             Select Case i
                 Case 1, 10
-                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * WaterInAmax, 267 + 4)
+                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * 12, 267 + 4)
                 Case 2, 9
-                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * WaterInAmax, 258 + 2)
+                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * 12, 258 + 2)
                 Case 3, 8
-                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * WaterInAmax, 250 + 2)
+                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * 12, 250 + 2)
                 Case 4, 7
-                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * WaterInAmax, 242 + 2)
+                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * 12, 242 + 2)
                 Case 5, 6
-                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * WaterInAmax, 239 + 2)
+                    WaterDropB(i).Location = New System.Drawing.Point(260 - (i - 1) * 12, 239 + 2)
             End Select
             WaterDropB(i).SizeMode = PictureBoxSizeMode.StretchImage
             WaterDropB(i).Visible = True
@@ -574,11 +574,10 @@ Public Class Form
 
         ' Every come, in, out and drop queue is a belt with a fixed number of slots. Each tick
         ' UpdateQueue pushes a 0 onto the belts, then dequeues whatever sits past the last slot,
-        ' so an item moves one slot per tick. The For bound is read once, so exactly Count - 10
-        ' items leave and 10 remain. The bounds 11, 6, 13, 7 and 21 are each belt's Max + 1 and
-        ' must change with the constants.
-        If qComeA.Count > 10 Then
-            For i = 11 To qComeA.count
+        ' so an item moves one slot per tick. The For bound is read once, so exactly Count - Max
+        ' items leave and the belt's Max remain.
+        If qComeA.Count > WaterComeAmax Then
+            For i = WaterComeAmax + 1 To qComeA.count
                 ' Admission is checked against the tub level before this tick's inflow is added.
                 ' Drops pass only while Tub is strictly below Threshold.
                 If Val(Threshold.Text) > Val(Tub.Text) Then
@@ -598,8 +597,8 @@ Public Class Form
             Next
         End If
 
-        If qComeB.Count > 5 Then
-            For i = 6 To qComeB.count
+        If qComeB.Count > WaterComeBmax Then
+            For i = WaterComeBmax + 1 To qComeB.count
                 If Val(Threshold.Text) > Val(Tub.Text) Then
                     qInB.enqueue(qComeB.dequeue)
                 Else
@@ -615,7 +614,7 @@ Public Class Form
         End If
 
         If qInA.count > WaterInAmax Then
-            For i = 13 To qInA.count
+            For i = WaterInAmax + 1 To qInA.count
                 Select Case qInA.dequeue
                     Case Is >= 1
                         ' A small drop adds 1 unit. If the tub would pass N = 100, the drop goes
@@ -635,8 +634,8 @@ Public Class Form
             Next
         End If
 
-        If qInB.count > 6 Then
-            For i = 7 To qInB.count
+        If qInB.count > WaterInBmax Then
+            For i = WaterInBmax + 1 To qInB.count
                 Select Case qInB.dequeue
                     Case Is >= 1
                         ' A large drop needs two free units, so it overflows once Tub reaches 99.
@@ -653,20 +652,20 @@ Public Class Form
             Next
         End If
 
-        If qOutA.count > 10 Then
-            For i = 11 To qOutA.count
+        If qOutA.count > WaterOutAmax Then
+            For i = WaterOutAmax + 1 To qOutA.count
                 qOutA.dequeue()
             Next
         End If
 
-        If qOutB.count > 5 Then
-            For i = 6 To qOutB.count
+        If qOutB.count > WaterOutBmax Then
+            For i = WaterOutBmax + 1 To qOutB.count
                 qOutB.dequeue()
             Next
         End If
 
         If qDropA.count > WaterDropAmax Then
-            For i = 21 To qDropA.count
+            For i = WaterDropAmax + 1 To qDropA.count
                 Select Case qDropA.dequeue
                     Case 1
                         DropA.Text = Val(DropA.Text) + 1
@@ -675,7 +674,7 @@ Public Class Form
         End If
 
         If qDropB.count > WaterDropBmax Then
-            For i = 11 To qDropB.count
+            For i = WaterDropBmax + 1 To qDropB.count
                 Select Case qDropB.dequeue
                     Case 1
                         DropB.Text = Val(DropB.Text) + 1
@@ -852,7 +851,7 @@ Public Class Form
         TubAGraph.Size = New System.Drawing.Size(100, 0)
         TubBGraph.Size = New System.Drawing.Size(100, 0)
 
-        Threshold.Text = WaterDropAmax
+        Threshold.Text = 20
         ThresholdControl.Value = 800
         Dim drawLocation As System.Drawing.Point
         drawLocation = ThresholdLine.Location
