@@ -38,7 +38,7 @@ Public Class Form
     Dim Tv, Td, D1_S, D1_B, D2_S, D2_B, Dbar_S, Dbar_B, D1new_S, D1new_B, D2new_S, D2new_B As Double
     Dim Lambda1_S, Lambda1_B, Lambda2_S, Lambda2_B, Mu1, Mu2, uSTAR_S, uSTAR_B, Delta_S, Delta_B As Double
     Dim C1, C2, Pv_drop, Pd_drop, Pv_block, Pd_block As Double
-    Dim i, k As Integer
+    Dim i As Integer
     Dim j As Double
     Dim Interval As Integer
 
@@ -48,7 +48,7 @@ Public Class Form
         Dim Pdrop(1, 49) As Double
         Dim gamma0, gamma1, gamma2 As Double
         Dim flag As Boolean
-        Dim a, c, d, root1, E0, u0, u1, Usum As Double
+        Dim a, c, d, root1, E0, u0, u1 As Double
 
         ' j is bumped before use, so Tv runs 51.25, 52.25 … 99.25 and Td = Tv + 0.5. Results go
         ' into Pdrop columns 1 to 49; column 0 is never written and stays 0.
@@ -116,7 +116,6 @@ Public Class Form
             ' C1/C2 = E0.
             C2 = 1 / (E0 * u0 + u1)
             C1 = E0 * C2
-            Usum = C1 * u0 + C2 * u1
             ' A small drop overflows only at level N, and a large one at 99 or 100. Hence P(N) is
             ' used for Pv_drop and levels 99 to 100 for Pd_drop.
             Pv_drop = P(N) * C2
@@ -155,7 +154,7 @@ Public Class Form
         ' worst giving 50. A NaN entry fails both tests.
         While j >= 0 And Not flag
             If Pdrop(0, j) <= 0.01 And Pdrop(1, j) <= 0.05 Then
-                Threshold.Text = CType((j + 50), String)
+                Threshold.Text = j + 50
                 flag = True
             End If
             j = j - 1
@@ -189,7 +188,7 @@ Public Class Form
     ''' P and H are only meaningful inside that loop.
     ''' </summary>
     Function U(ByVal x As Double) As Double
-        Dim k1, k2, k3, k4, m, m2, Dval, D1val, D2val, UStarVal As Double
+        Dim k1, k2, k3, m, m2, Dval, D1val, D2val, UStarVal As Double
         If x <= Fix(Tv) / N Then
             m = Lambda1_S
             m2 = Lambda2_S
@@ -208,24 +207,19 @@ Public Class Form
         k1 = -1 / (2 * Dval)
         k2 = D1val / Dval * Mu1 + 4 * D2val / Dval * Mu2
         k3 = (x - UStarVal) * (x - UStarVal)
-        k4 = Math.Exp(k1 * k2 * k3)
-        Return k4
+        Return Math.Exp(k1 * k2 * k3)
     End Function
     ''' <summary>
     ''' x is a level in units (0 to N); the 1/N is the width of one unit.
     ''' </summary>
     Function P(ByVal x As Double) As Double
-        Dim PP As Double
-        PP = U(x / N) / N
-        Return PP
+        Return U(x / N) / N
     End Function
     ''' <summary>
     ''' Upper tail of the standard normal, 1 - Phi(x).
     ''' </summary>
     Function H(ByVal x As Double) As Double
-        Dim HH As Double
-        HH = 0.5 * (1 - erf(x / Math.Sqrt(2)))
-        Return HH
+        Return 0.5 * (1 - erf(x / Math.Sqrt(2)))
     End Function
     Function alea()
         ' Randomize reseeds from the system timer on every call.
@@ -259,7 +253,7 @@ Public Class Form
 
         ' erf(x) = 2*Phi(x*sqrt(2)) - 1, with negative arguments handled by odd symmetry.
         If X < 0 Then
-            erf = -1 * (2 * Gauss((Math.Sqrt(2) * (Math.Abs(X)))) - 1)
+            erf = -1 * (2 * Gauss(Math.Sqrt(2) * Math.Abs(X)) - 1)
         Else
             erf = 2 * Gauss(Math.Sqrt(2) * X) - 1
         End If
@@ -318,7 +312,7 @@ Public Class Form
         InB.Text = 0
         OutA.Text = 0
         OutB.Text = 0
-        TotalEvent.Text = CType(Val(TotalEvent.Text) + 1, String)
+        TotalEvent.Text = Val(TotalEvent.Text) + 1
         ' Each per-second rate is divided by Interval (100 ticks per second) to give a per-tick
         ' rate. With the reset values (Lambda 2.5 each, h*6 = 0.625 each, Mu 0.125, TubA 26, TubB
         ' 13), Sum = 11.125 / 100 = 0.11125 expected events per tick. Outflow scales with the tub
@@ -331,8 +325,8 @@ Public Class Form
         ProOutA = Val(TubA.Text) * Mu1_N / Interval / Sum
         ProOutB = Val(TubB.Text) * Mu2_N / Interval / Sum
         Dim ProbComer As Integer
-        ProbComer = Randpoisson((Sum))
-        For ComeNo = 1 To (ProbComer)
+        ProbComer = Randpoisson(Sum)
+        For ComeNo = 1 To ProbComer
             Randomize()
             Prob = Rnd()
             ' Prob is matched against cumulative bands in the order ComeA, ComeB, DropA, DropB,
@@ -347,16 +341,16 @@ Public Class Form
             ElseIf (Prob > ProComeA + ProComeB + ProDropA And Prob <= ProComeA + ProComeB + ProDropA + ProDropB) Then
                 qComeB.enqueue(2)
             ElseIf (Prob > ProComeA + ProComeB + ProDropA + ProDropB And Prob <= ProComeA + ProComeB + ProDropA + ProDropB + ProOutA) Then
-                Tub.Text = CType(Val(Tub.Text) - 1, String)
+                Tub.Text = Val(Tub.Text) - 1
                 TubGraphUpdate()
-                TubA.Text = CType(Val(TubA.Text) - 1, String)
-                OutA.Text = CType(Val(OutA.Text) + 1, String)
+                TubA.Text = Val(TubA.Text) - 1
+                OutA.Text = Val(OutA.Text) + 1
                 qOutA.enqueue(1)
             Else
-                Tub.Text = CType(Val(Tub.Text) - 2, String)
+                Tub.Text = Val(Tub.Text) - 2
                 TubGraphUpdate()
-                TubB.Text = CType(Val(TubB.Text) - 1, String)
-                OutB.Text = CType(Val(OutB.Text) + 1, String)
+                TubB.Text = Val(TubB.Text) - 1
+                OutB.Text = Val(OutB.Text) + 1
                 qOutB.enqueue(1)
             End If
         Next
@@ -621,9 +615,9 @@ Public Class Form
                         ' onto the drop belt instead. DropA counts it only when it leaves that
                         ' belt, 20 ticks later.
                         If (Val(Tub.Text) + 1 <= N) Then
-                            Tub.Text = CType(Val(Tub.Text) + 1, String)
-                            TubA.Text = CType(Val(TubA.Text) + 1, String)
-                            AcceptedA.Text = CType(Val(AcceptedA.Text) + 1, String)
+                            Tub.Text = Val(Tub.Text) + 1
+                            TubA.Text = Val(TubA.Text) + 1
+                            AcceptedA.Text = Val(AcceptedA.Text) + 1
                             TubGraphUpdate()
                         Else
                             qDropA.enqueue(1)
@@ -640,9 +634,9 @@ Public Class Form
                     Case Is >= 1
                         ' A large drop needs two free units, so it overflows once Tub reaches 99.
                         If (Val(Tub.Text) + 2 <= N) Then
-                            Tub.Text = CType(Val(Tub.Text) + 2, String)
-                            TubB.Text = CType(Val(TubB.Text) + 1, String)
-                            AcceptedB.Text = CType(Val(AcceptedB.Text) + 1, String)
+                            Tub.Text = Val(Tub.Text) + 2
+                            TubB.Text = Val(TubB.Text) + 1
+                            AcceptedB.Text = Val(AcceptedB.Text) + 1
                             TubGraphUpdate()
                         Else
                             qDropB.enqueue(1)
@@ -692,7 +686,7 @@ Public Class Form
         UpdateImg()
         Tub.Text = Tub.Text
 
-        TimeCount.Text = CType(Fix(Val(TotalEvent.Text) / Interval), String)
+        TimeCount.Text = Fix(Val(TotalEvent.Text) / Interval)
 
         ' The button shows the mode a click switches to, so "Manual" means the threshold is
         ' automatic. Every Interval*2 ticks, speeds are redrawn and the threshold recomputed. In
@@ -700,14 +694,14 @@ Public Class Form
         ' 4000, giving 0.20005 down to 0.05005.
         If AutoButton.Text = "Manual" Then
             If Val(TotalEvent.Text) Mod (Interval * 2) = 0 Then
-                InASpeed.Value = CType(Int(3501 * Rnd()) + 1000, Integer)
-                InBSpeed.Value = CType(Int(3501 * Rnd()) + 1000, Integer)
-                OutASpeed.Value = CType(Int(3001 * Rnd()) + 1000, Integer)
-                OutBSpeed.Value = CType(Int(3001 * Rnd()) + 1000, Integer)
-                InASpeedDis.Text = CType((5001 - InASpeed.Value) / 1000, String)
-                InBSpeedDis.Text = CType((5001 - InBSpeed.Value) / 1000, String)
-                OutASpeedDis.Text = CType((5001 - OutASpeed.Value) / 20000, String)
-                OutBSpeedDis.Text = CType((5001 - OutBSpeed.Value) / 20000, String)
+                InASpeed.Value = Int(3501 * Rnd()) + 1000
+                InBSpeed.Value = Int(3501 * Rnd()) + 1000
+                OutASpeed.Value = Int(3001 * Rnd()) + 1000
+                OutBSpeed.Value = Int(3001 * Rnd()) + 1000
+                InASpeedDis.Text = (5001 - InASpeed.Value) / 1000
+                InBSpeedDis.Text = (5001 - InBSpeed.Value) / 1000
+                OutASpeedDis.Text = (5001 - OutASpeed.Value) / 20000
+                OutBSpeedDis.Text = (5001 - OutBSpeed.Value) / 20000
                 Lambda1 = Val(InASpeedDis.Text)
                 Lambda2 = Val(InBSpeedDis.Text)
                 h1 = Lambda1 / 24
@@ -719,7 +713,7 @@ Public Class Form
         End If
         ' The danger label toggles every 10 ticks once either drop count passes 8. Passing 17
         ' stops the timer.
-        If (((DropA.Text > 8) Or (DropB.Text > 8))) Then
+        If DropA.Text > 8 Or DropB.Text > 8 Then
             If (Val(TotalEvent.Text) Mod 10 = 0) Then
                 If (Danger.Visible = True) Then
                     Danger.Visible = False
@@ -728,7 +722,7 @@ Public Class Form
                 End If
             End If
         End If
-        If ((DropA.Text > 17) Or (DropB.Text > 17)) Then
+        If DropA.Text > 17 Or DropB.Text > 17 Then
             Danger.Text = "! Game Over !"
             Danger.Visible = True
             Timer.Enabled = False
@@ -752,7 +746,7 @@ Public Class Form
         Version.Text = "Version: " & ver.ToString()
         ' Ticks per second: 1000 / 10 = 100 with the 10 ms timer. TimeCount = TotalEvent /
         ' Interval is elapsed simulated seconds.
-        Interval = CType(1000 / Timer.Interval, Integer)
+        Interval = 1000 / Timer.Interval
         Randomize()
         ' CreateWater must run before ResetAll, which sets Visible on every picture box it builds.
         CreateWater()
@@ -873,24 +867,24 @@ Public Class Form
 
 
     Private Sub InASpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles InASpeed.Scroll
-        InASpeedDis.Text = CType((5001 - InASpeed.Value) / 1000, String)
+        InASpeedDis.Text = (5001 - InASpeed.Value) / 1000
         Lambda1 = Val(InASpeedDis.Text)
         h1 = Lambda1 / 24
     End Sub
 
     Private Sub InBSpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles InBSpeed.Scroll
-        InBSpeedDis.Text = CType((5001 - InBSpeed.Value) / 1000, String)
+        InBSpeedDis.Text = (5001 - InBSpeed.Value) / 1000
         Lambda2 = Val(InBSpeedDis.Text)
         h2 = Lambda2 / 24
     End Sub
 
     Private Sub OutASpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles OutASpeed.Scroll
-        OutASpeedDis.Text = CType((5001 - OutASpeed.Value) / 20000, String)
+        OutASpeedDis.Text = (5001 - OutASpeed.Value) / 20000
         Mu1_N = Val(OutASpeedDis.Text)
     End Sub
 
     Private Sub OutBSpeed_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles OutBSpeed.Scroll
-        OutBSpeedDis.Text = CType((5001 - OutBSpeed.Value) / 20000, String)
+        OutBSpeedDis.Text = (5001 - OutBSpeed.Value) / 20000
         Mu2_N = Val(OutBSpeedDis.Text)
     End Sub
 
