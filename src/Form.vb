@@ -119,7 +119,7 @@ Public Class Form
             ' A small drop overflows only at level N, and a large one at 99 or 100. Hence P(N) is
             ' used for Pv_drop and levels 99 to 100 for Pd_drop.
             Pv_drop = P(N) * C2
-            For i = 99 To 100
+            For i = 99 To N
                 If i <= Fix(Tv) Then
                     Pd_drop = Pd_drop + P(i) * C1
                 Else
@@ -127,14 +127,14 @@ Public Class Form
                 End If
             Next i
             Pv_block = (1 - Tv + Fix(Tv)) * P(Fix(Tv)) * C1
-            For i = Fix(Tv) + 1 To 100 Step 1
+            For i = Fix(Tv) + 1 To N Step 1
                 If i <= Fix(Tv) Then
                     Pv_block = Pv_block + P(i) * C1
                 Else
                     Pv_block = Pv_block + P(i) * C2
                 End If
             Next i
-            For i = Fix(Td) + 1 To 100 Step 1
+            For i = Fix(Td) + 1 To N Step 1
                 If i <= Fix(Tv) Then
                     Pd_block = Pd_block + P(i) * C1
                 Else
@@ -266,7 +266,7 @@ Public Class Form
     ''' 5e-16. Above 37 the result is taken as 1.
     ''' </summary>
     Function Gauss(ByVal X As Double) As Double
-        ' The accuracy is given as O^(-15)
+        ' The accuracy is given as 10^(-15)
         '------------------------------------------
 
         Dim Term, Sum, Fact, W As Double
@@ -302,7 +302,7 @@ Public Class Form
         ' Maps the scrollbar value v to Y = 300 + 0.12*v and Threshold = 100 - v/10. ResetAll's v
         ' = 800 gives Y = 396 and Threshold 20.
         currentPoint.Y = 300 + 120 * ThresholdControl.Value / N / 10
-        Threshold.Text = Int(100 + (300 - currentPoint.Y) / 120 * 100)
+        Threshold.Text = Int(N + (300 - currentPoint.Y) / 120 * N)
         ThresholdLine.Location = currentPoint
     End Sub
     Public Sub GenEvent()
@@ -794,7 +794,7 @@ Public Class Form
         TubB.Text = 13
         ' With these values Tub starts at 26 + 13*2 = 52.
         Tub.Text = Val(TubA.Text) + Val(TubB.Text) * 2
-        Threshold.Text = 100
+        Threshold.Text = N
 
         InASpeedDis.Text = "2.50"
         InBSpeedDis.Text = "2.50"
