@@ -324,9 +324,9 @@ Public Class Form
         ProDropB = h2 * 6 / Interval / Sum
         ProOutA = Val(TubA.Text) * Mu1_N / Interval / Sum
         ProOutB = Val(TubB.Text) * Mu2_N / Interval / Sum
-        Dim ProbComer As Integer
-        ProbComer = Randpoisson(Sum)
-        For ComeNo = 1 To ProbComer
+        Dim EventCount As Integer
+        EventCount = Randpoisson(Sum)
+        For ComeNo = 1 To EventCount
             Randomize()
             Prob = Rnd()
             ' Prob is matched against cumulative bands in the order ComeA, ComeB, DropA, DropB,
